@@ -1,0 +1,7 @@
+Public Module globaisx
+
+    ''' <summary>
+    ''' Every read and write of this module's session data must use this exact key.
+    ''' </summary>
+    Public Const SESSION_KEYDestaques As String = "kjfgahsdgfsajdkfxxxxxDestaques"
+End Module
