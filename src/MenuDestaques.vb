@@ -1,12 +1,12 @@
 Imports System.IO
 Imports Gizmox.WebGUI.Forms
-Imports InovarMais.Core.Data
-Imports InovarMais.Core
-Imports InovarMais.Core.Shared
+Imports GalmelioMais.Core.Data
+Imports GalmelioMais.Core
+Imports GalmelioMais.Core.Shared
 Imports CyvaTec.Destaques
 
 Public Class MenuDestaques
-    Inherits InovarMais.Core.Web.UserControlBase
+    Inherits GalmelioMais.Core.Web.UserControlBase
     Implements IDadosDestaques
 
     Private vm As MenuDestaquesVM
@@ -74,7 +74,7 @@ Public Class MenuDestaques
         PreencheSeccao1()
         PreencheSeccao2()
         MostraFoto()
-        InovarMais.Core.Web.Style.Styler.ForceApply(Me)
+        GalmelioMais.Core.Web.Style.Styler.ForceApply(Me)
 
         dirtyWarningSec1.SetWarningsToEnableTo(True)
         dirtyWarningSec2.SetWarningsToEnableTo(True)

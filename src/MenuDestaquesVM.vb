@@ -60,7 +60,7 @@ Public Class MenuDestaquesVM
     ''' previously stored sections and logos unreachable.
     ''' </summary>
     Public Shared Function GeraChave(ByVal anoLetivo As Integer, ByVal programa As String) As String
-        Dim sb = New Text.StringBuilder
+        Dim sb = New System.Text.StringBuilder
         sb.Append(programa)
         sb.Append("#")
         sb.Append("Destaques")

@@ -1,5 +1,5 @@
 Public Class MyOwnMessageBox
-    Inherits MilaLia.Core.Web.FormBase
+    Inherits GalmelioMais.Core.Web.FormBase
 
 
     Public Sub SetTitle(ByVal title As String)

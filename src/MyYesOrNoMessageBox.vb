@@ -1,5 +1,5 @@
 Public Class MyYesOrNoMessageBox
-    Inherits MilaLia.Core.Web.FormBase
+    Inherits GalmelioMais.Core.Web.FormBase
 
     <System.ComponentModel.Browsable(False)> _
     Public WriteOnly Property _TituloMensagem As String
