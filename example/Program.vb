@@ -21,7 +21,7 @@ Module Program
         Else
             Dim menu As New CyvaTec.MenuDestaques
             Dim rodape As New CyvaTec.VisualizarDestaqueLogin With {.Top = menu.Height}
-            Dim imagem As New PictureBox With {.Left = rodape.Width, .Top = menu.Height, .Size = New Size(220, 100)}
+            Dim imagem As New PictureBox With {.Left = rodape.Width, .Top = menu.Height, .Size = New Size(220, 100), .BorderStyle = BorderStyle.FixedSingle}
             Dim mostraLogin As Action =
                 Sub()
                     rodape.PopulateForm(CyvaTec.MenuDestaquesVM.MostraMensagemLogin(anoLetivo, programa, corFundo, corFooter, cnnImagens, cnnIdent))
@@ -30,6 +30,7 @@ Module Program
                 End Sub
             Dim styler As New CyvaTec.Destaques.Styler With {.BtNovoLogotipo = "BtNovo", .BtApagarLogotipo = "BtApagar", .BtGravar = "BtGravar", .BtPrevisualizar = "BtPrevisualizar"}
             menu.PopulateForm(anoLetivo, programa, corFundo, corFooter, styler, cnnIdent, cnnImagens, utilizador, mostraLogin)
+            AddHandler menu.ApagaImagem, Sub(key) mostraLogin()
             mostraLogin()
             janela.Controls.AddRange({menu, rodape, imagem})
         End If

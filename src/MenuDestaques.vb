@@ -574,6 +574,7 @@ Public Class MenuDestaques
 
     Private Sub btApagaImg_Click(sender As System.Object, e As System.EventArgs) Handles btApagaImg.Click
         vm.ApagarImagem()
+        RaiseEvent ApagaImagem(vm.DaKeyDestaques)
         MostraFoto()
     End Sub
 

@@ -52,7 +52,7 @@ Namespace GalmelioMais.Core
 
         Public Sub SetControlsToHandlerWhenDirty(ParamArray controls As SWF.Control())
             For Each control In controls
-                AddHandler control.TextChanged, Sub() IsInEditMode = True
+                AddHandler control.TextChanged, Sub() If control.Focused Then IsInEditMode = True
             Next
         End Sub
 

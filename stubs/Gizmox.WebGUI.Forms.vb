@@ -250,6 +250,12 @@ Namespace Gizmox.WebGUI.Forms
             MyBase.OnCellClick(e)
             RaiseEvent CellClick(Me, New DataGridViewCellEventArgs(e.ColumnIndex, e.RowIndex))
         End Sub
+
+        Protected Overrides Sub OnCellFormatting(e As SWF.DataGridViewCellFormattingEventArgs)
+            Dim column = TryCast(Columns(e.ColumnIndex), DataGridViewImageColumn)
+            If column IsNot Nothing AndAlso e.Value Is Nothing Then e.Value = column.Image
+            MyBase.OnCellFormatting(e)
+        End Sub
     End Class
 
     Public Class DataGridViewCellEventArgs
@@ -296,13 +302,6 @@ Namespace Gizmox.WebGUI.Forms
         End Sub
 
         Public Property Image As Image
-            Get
-                Return CType(DefaultCellStyle.NullValue, Image)
-            End Get
-            Set(value As Image)
-                DefaultCellStyle.NullValue = value
-            End Set
-        End Property
     End Class
 
     ''' <summary>The desktop's file dialog; the chosen file stands as the posted file.</summary>
