@@ -152,7 +152,10 @@ Public Class JobTests
             Assert.True(e.Modelo().VerificaSeTemImagemEscola())
             Assert.Equal(Color.Red.ToArgb(), CType(e.Modelo().GetLogoInDb(), Bitmap).GetPixel(5, 5).ToArgb())
             Assert.Equal(1, e.Alteracoes)
+            Dim apagada As String = Nothing
+            AddHandler e.Menu.ApagaImagem, Sub(chave) apagada = chave
             e.Controlo(Of Button)("btApagaImg").PerformClick()
+            Assert.Equal("P#Destaques#2026", apagada)
             Assert.False(e.Modelo().VerificaSeTemImagemEscola())
             Assert.Equal(Color.White.ToArgb(), CType(logo.Image, Bitmap).GetPixel(5, 5).ToArgb())
         End Using
