@@ -100,7 +100,7 @@ Namespace GalmelioMais.Core.Web
 
         ''' <summary>Hands the file to the user: the desktop's opener opens it.</summary>
         Public Sub SendFile(path As String, fileName As String, contentType As DownloadContentType)
-            Process.Start("xdg-open", """" & path & """")
+            Gizmox.WebGUI.Forms.Link.Open(path)
         End Sub
     End Class
 
