@@ -21,8 +21,8 @@ Public Class Mensagem2
         End If
 
 
-        ' Only postbacks load the stored message.
-        If IsPostBack Then
+        ' Only the first view loads the stored message, so a postback keeps the user's edits.
+        If Not IsPostBack Then
 
             HttpContext.Current.Session("Mensagem2") = SessaoDados.Mensagem2
 

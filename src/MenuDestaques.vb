@@ -324,7 +324,7 @@ Public Class MenuDestaques
         End If
         Dim str, str1 As String
 
-        str = System.Web.HttpContext.Current.Session("Mensagem1").ToString
+        str = If(System.Web.HttpContext.Current.Session("Mensagem1"), msg1).ToString
         str1 = "<br>"
         ' Removes one trailing "<br>", in any letter case, that the editor leaves at the end. For
         ' example, "Olá<br>" has 7 characters, minus 4 leaves "Olá". With "a<br><br>", only the
@@ -358,13 +358,14 @@ Public Class MenuDestaques
     End Sub
 
     Private Sub Gravar2_Click(sender As System.Object, e As System.EventArgs) Handles btGravar2.Click
+        dirtyWarningSec2.SetWarningsToEnableTo(False)
         If System.Web.HttpContext.Current.Session("Mensagem2") Is Nothing Then
             msg2 = ""
         End If
         Dim str, str1 As String
         Dim destaque__ As Destaque
 
-        str = System.Web.HttpContext.Current.Session("Mensagem2").ToString
+        str = If(System.Web.HttpContext.Current.Session("Mensagem2"), msg2).ToString
         str1 = "<br>"
         If str.ToLower().EndsWith(str1) Then
             Dim i2 As Integer = str.Length
@@ -387,6 +388,7 @@ Public Class MenuDestaques
         RefreshEditor(APB_contentorMensagem2, GroupBoxDestaque2)
 
         PreencheSeccao2()
+        dirtyWarningSec2.SetWarningsToEnableTo(True)
     End Sub
 
     Private Sub Ativa1(ByVal i As Object)
@@ -404,7 +406,7 @@ Public Class MenuDestaques
     End Sub
 
     Private Sub Ativa2(ByVal i As Object)
-
+        dirtyWarningSec2.SetWarningsToEnableTo(False)
         Dim destaque__ As Destaque
         destaque__ = CType(i, Destaque)
 
@@ -412,6 +414,7 @@ Public Class MenuDestaques
         destaque__.Ativo = True
         SerializeModelAndRaiseOnChanged()
         PreencheSeccao2()
+        dirtyWarningSec2.SetWarningsToEnableTo(True)
     End Sub
 
     Private Sub AtivaDestaque1()

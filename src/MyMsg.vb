@@ -141,19 +141,18 @@ Class MyMsg
 
     ''' <summary>
     ''' The closed handler is attached before SetMessage, because with a lifetime the timer can
-    ''' close the form.
+    ''' close the form. The popup does not block, and it disposes itself when it closes.
     ''' </summary>
     Friend Shared Sub L(ByVal body As String,
                          ByVal closed As Action,
                          ByVal lifeTime As JLegenda.Time)
 
-        Using msg As New JLegenda()
-            If closed IsNot Nothing Then
-                AddHandler msg.FormClosed, Sub() closed.Invoke()
-            End If
-            msg.SetMessage(body, lifeTime)
-            msg.ShowPopup()
-        End Using
+        Dim msg As New JLegenda()
+        If closed IsNot Nothing Then
+            AddHandler msg.FormClosed, Sub() closed.Invoke()
+        End If
+        msg.SetMessage(body, lifeTime)
+        msg.ShowPopup()
     End Sub
 
     ''' <summary>
@@ -366,9 +365,8 @@ Class MyMsg
 
 
     ''' <summary>
-    ''' The button events take no arguments, so the callbacks and their arguments are handed to
-    ''' InvokeYesMethod and InvokeNoMethod through shared fields. They are set before the box is
-    ''' built.
+    ''' The button events take no arguments, so each box's handlers keep their own callback and
+    ''' argument.
     ''' </summary>
     Friend Shared Sub YN(ByVal body As String,
                          ByVal subject As String,
@@ -380,45 +378,21 @@ Class MyMsg
                          ByVal width As Integer,
                          ByVal height As Integer)
 
-        _yes = yes
-        _no = no
-        _yes_param = yes_param
-        _no_param = no_param
-
         Dim msg As New MyYesOrNoMessageBox With {._ConteudoMensagem = body,
                                                  ._TituloMensagem = subject,
                                                  .Width = width,
                                                  .Height = height}
 
         If yes IsNot Nothing Then
-            AddHandler msg.BotaoSimClicked, AddressOf InvokeYesMethod
+            AddHandler msg.BotaoSimClicked, Sub() yes.Invoke(yes_param)
         End If
 
         If no IsNot Nothing Then
-            AddHandler msg.BotaoNaoClicked, AddressOf InvokeNoMethod
+            AddHandler msg.BotaoNaoClicked, Sub() no.Invoke(no_param)
         End If
 
         msg.ShowDialog()
 
-    End Sub
-
-    ''' <summary>
-    ''' Shared fields exist once for the whole application. They always hold what the most recent
-    ''' call of the overload above set.
-    ''' </summary>
-    Private Shared _yes As Action(Of Object)
-    Private Shared _no As Action(Of Object)
-    Private Shared _yes_param As Object
-    Private Shared _no_param As Object
-
-
-    Private Shared Sub InvokeYesMethod()
-        _yes.Invoke(_yes_param)
-    End Sub
-
-
-    Private Shared Sub InvokeNoMethod()
-        _no.Invoke(_no_param)
     End Sub
 
 End Class

@@ -16,9 +16,9 @@ Public Class MyOwnMessageBox
     End Sub
 
     ''' <summary>
-    ''' Closing by any route, not only the OK button, disposes the form.
+    ''' Closing by any route, not only the OK button, disposes the form once it has closed.
     ''' </summary>
-    Private Sub MyOwnMessageBox_FormClosing(ByVal sender As Object, ByVal e As Gizmox.WebGUI.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub MyOwnMessageBox_FormClosed(ByVal sender As Object, ByVal e As EventArgs) Handles Me.FormClosed
         Me.Dispose()
     End Sub
 End Class

@@ -29,7 +29,7 @@ Public Module UiExtensions
     Public Sub DisposeChildren(control As Control)
         Try
             Dim controle As Control
-            For Each controle In control.Controls
+            For Each controle In control.Controls.Cast(Of Control).ToArray()
                 ' Children are disposed first, so the deepest controls go before their parents.
                 If controle.HasChildren Then DisposeChildren(controle)
 

@@ -34,7 +34,7 @@ Partial Class VisualizarLoginDefault
         'PnlFooter
         '
         Me.PnlFooter.Controls.Add(Me.lbl_copyright)
-        Me.PnlFooter.Dock = Gizmox.WebGUI.Forms.DockStyle.Right
+        Me.PnlFooter.Dock = Gizmox.WebGUI.Forms.DockStyle.Bottom
         Me.PnlFooter.ForeColor = System.Drawing.Color.DarkOrange
         Me.PnlFooter.Location = New System.Drawing.Point(0, 170)
         Me.PnlFooter.Name = "PnlFooter"

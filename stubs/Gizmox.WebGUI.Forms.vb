@@ -125,9 +125,9 @@ Namespace Gizmox.WebGUI.Forms
             KeyPreview = True
         End Sub
 
-        ''' <summary>Like ShowDialog, it returns when the popup has closed.</summary>
+        ''' <summary>Shows the popup without blocking, as a form shown with Show.</summary>
         Public Sub ShowPopup()
-            ShowDialog()
+            Show()
         End Sub
 
         Protected Overrides Sub OnKeyDown(e As SWF.KeyEventArgs)

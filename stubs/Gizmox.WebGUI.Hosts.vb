@@ -1,7 +1,7 @@
 ' Stand-in for the frame part of Gizmox.WebGUI (AspPageBox, AspPageBase, IEvent). No browser runs in a
-' desktop window, so the frame creates the page class that its Path names, loads it as a postback after
-' the event that created the frame, and plays the page's client script: each change of a page control's
-' text raises FireEvent with an event of Type "message".
+' desktop window, so the frame creates the page class that its Path names, loads it as a first view (not
+' a postback) after the event that created the frame, and plays the page's client script: each change of
+' a page control's text raises FireEvent with an event of Type "message".
 Namespace Gizmox.WebGUI.Common.Interfaces
     Public Interface IEvent
         ReadOnly Property Type As String
@@ -29,7 +29,6 @@ Namespace Gizmox.WebGUI.Forms.Hosts
             Dim name = IO.Path.GetFileNameWithoutExtension(Path)
             Dim page = CType(Activator.CreateInstance(Me.GetType().Assembly.GetType(Me.GetType().Namespace & "." & name)), AspPageBase)
             Dim caixa = New String(name.Where(AddressOf Char.IsDigit).ToArray())
-            page.IsPostBack = True
             page.Dock = SWF.DockStyle.Fill
             Controls.Add(page)
             For Each control As SWF.Control In page.Controls

@@ -35,6 +35,15 @@ Public Class JobTests
             Assert.Equal({"Dia 20", "Agosto"}, lista.Select(Function(d) d.Mensagem))
             Assert.Equal({True, False}, lista.Select(Function(d) d.Ativo))
             Assert.Equal("", e.Editor(1).Text)
+            For seccao = 1 To 2
+                ' Saved before the new frame has loaded: the session holds no message yet.
+                System.Web.HttpContext.Current.Session.Remove("Mensagem" & seccao)
+                Click(e.Controlo(Of LinkLabel)("btNovoDestaque" & seccao))
+                e.Controlo(Of TextBox)("TxtTituloSec" & seccao).Text = "Sem texto"
+                e.Grava(seccao)
+            Next
+            Assert.Equal(" - Sem texto", e.Linhas(1).Last())
+            Assert.Equal({""}, e.Modelo().DaListaDestaquesSeccao2().Select(Function(d) d.Mensagem))
         End Using
     End Sub
 
@@ -196,6 +205,7 @@ Public Class JobTests
             rodape.PopulateForm(MenuDestaquesVM.MostraMensagemLogin(2026, "P", Color.Blue, Color.Navy, e.Imagens, e.Ident))
             Assert.Contains("© " & DateTime.Now.Year & " ", Find(Of Label)(rodape, "lbl_copyright").Text)
             Assert.Equal(Color.Navy, Find(Of Panel)(rodape, "PnlFooter").BackColor)
+            Assert.Equal(New Rectangle(0, 170, 690, 30), Find(Of Panel)(rodape, "PnlFooter").Bounds)
             Assert.Equal({"http://www.empresa.example/"}, Abridor.Abertos(Sub() Click(Find(Of PictureBox)(rodape, "pb_logoGalmelio"))))
             Assert.Equal({"http://www.empresa.example"}, Abridor.Abertos(Sub() Click(Find(Of LinkLabel)(rodape, "LinkLabel6"))))
         End Using
@@ -203,22 +213,30 @@ Public Class JobTests
 
     <Fact>
     Public Sub MessageBoxesShowTheirTextAndRunTheChosenCallback()
-        Dim recebido As Object = Nothing
-        OnDialog(Of MyYesOrNoMessageBox)(Sub(f) Press(f, "BtSim"))
-        MyMsg.YN("Pergunta?", Sub(x) recebido = x, 42)
-        Assert.Equal(42, recebido)
+        Dim recebidos As New List(Of Object)
+        OnDialog(Of MyYesOrNoMessageBox)(Sub(f)
+                                             OnDialog(Of MyYesOrNoMessageBox)(Sub(g) Press(g, "BtSim"))
+                                             MyMsg.YN("Outra pergunta?", Sub(x) recebidos.Add(x), 7)
+                                             Press(f, "BtSim")
+                                         End Sub)
+        MyMsg.YN("Pergunta?", Sub(x) recebidos.Add(x), 42)
+        Assert.Equal(New Object() {7, 42}, recebidos)
         Dim textos As New List(Of String)
         OnDialog(Of MyOwnMessageBox)(Sub(f)
                                          textos.Add(Find(Of TextBox)(f, "txtMsg").Text)
                                          Press(f, "btnOK")
                                      End Sub)
         MyMsg.W(MyMsg.MyWarnings.ForamImportadosXRegistosComSucesso, "3")
-        OnDialog(Of JLegenda)(Sub(f) textos.Add(Find(Of Label)(f, "lblLegenda").Text))
         Dim inicio = DateTime.Now
         MyMsg.L("Legenda", JLegenda.Time.Short)
+        Dim legenda = Application.OpenForms.OfType(Of JLegenda).Single()
+        textos.Add(Find(Of Label)(legenda, "lblLegenda").Text)
+        Pump(Function() legenda.IsDisposed)
         Assert.InRange((DateTime.Now - inicio).TotalMilliseconds, 1900, 4000)
-        OnDialog(Of JLegenda)(Sub(f) Click(Find(Of Label)(f, "lblLegenda")))
         MyMsg.L("Sem tempo")
+        legenda = Application.OpenForms.OfType(Of JLegenda).Single()
+        Click(Find(Of Label)(legenda, "lblLegenda"))
+        Assert.True(legenda.IsDisposed)
         Assert.Equal({"Foram importados 3 registo(s) com sucesso.", "Legenda"}, textos)
     End Sub
 

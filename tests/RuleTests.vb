@@ -216,6 +216,18 @@ Public Class UiExtensionsTests
     End Sub
 
     <Fact>
+    Public Sub DisposeChildrenDisposesEveryChild()
+        Dim pai As New Gizmox.WebGUI.Forms.Control
+        Dim filhos = {New Gizmox.WebGUI.Forms.Control, New Gizmox.WebGUI.Forms.Control, New Gizmox.WebGUI.Forms.Control}
+        pai.Controls.AddRange(filhos)
+        filhos(0).Controls.Add(New Gizmox.WebGUI.Forms.Control)
+        Dim neto = filhos(0).Controls(0)
+        pai.DisposeChildren()
+        Assert.All(filhos.Append(neto), Sub(c) Assert.True(c.IsDisposed))
+        Assert.Empty(pai.Controls)
+    End Sub
+
+    <Fact>
     Public Sub IsBetweenIncludesBothBounds()
         Assert.Equal({False, True, True, True, False}, {0, 1, 2, 3, 4}.Select(Function(i) i.IsBetween(1, 3)))
     End Sub

@@ -34,11 +34,11 @@ Friend Module Ui
         Click(grid, New Point(r.X + r.Width \ 2, r.Y + r.Height \ 2))
     End Sub
 
-    ''' <summary>When a form of type T opens (a modal box), act runs on it once.</summary>
+    ''' <summary>When a form of type T opens (a modal box, the newest if several are), act runs on it once.</summary>
     Friend Sub OnDialog(Of T As Form)(ByVal act As Action(Of T))
         Dim handler As EventHandler = Nothing
         handler = Sub(s, e)
-                      Dim f = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Visible AndAlso x.Modal)
+                      Dim f = Application.OpenForms.OfType(Of T).LastOrDefault(Function(x) x.Visible AndAlso x.Modal)
                       If f Is Nothing Then Return
                       RemoveHandler Application.Idle, handler
                       act(f)
