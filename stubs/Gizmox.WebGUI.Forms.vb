@@ -15,7 +15,6 @@ Namespace Gizmox.WebGUI.Forms
     Public Enum DockStyle
         Top = SWF.DockStyle.Top
         Bottom = SWF.DockStyle.Bottom
-        Right = SWF.DockStyle.Right
     End Enum
 
     Public Enum FlatStyle
