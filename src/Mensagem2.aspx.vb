@@ -8,7 +8,7 @@ Public Class Mensagem2
 
     Private ReadOnly Property SessaoDados As IDadosDestaques
         Get
-            Return DirectCast(Session("kjfgahsdgfsajdkfxxxxxDestaques"), IDadosDestaques)
+            Return DirectCast(Session(SESSION_KEYDestaques), IDadosDestaques)
         End Get
     End Property
 

@@ -27,7 +27,7 @@ Public Class MenuDestaques
 
     Private ReadOnly Property SessaoDados() As IDadosDestaques
         Get
-            Return CType(Me.Session("kjfgahsdgfsajdkfxxxxxDestaques"), IDadosDestaques)
+            Return CType(Me.Session(SESSION_KEYDestaques), IDadosDestaques)
         End Get
     End Property
 
@@ -65,7 +65,7 @@ Public Class MenuDestaques
         ' The control keeps itself in Session under this key, which SessaoDados reads back. That
         ' lets code holding the session reach Mensagem1/2 and PodeEditar1/2 through
         ' IDadosDestaques.
-        Me.Session("kjfgahsdgfsajdkfxxxxxDestaques") = Me
+        Me.Session(SESSION_KEYDestaques) = Me
         vm = New MenuDestaquesVM(anoletivo, programa, corFundo, corFooter, cnnImagens, cnnIdent, user)
 
         ''''''''''''''''''Define os nomes que constam nos label''''''''''

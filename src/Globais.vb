@@ -1,4 +1,4 @@
-Public Module globaisx
+Public Module Globais
 
     ''' <summary>
     ''' Every read and write of this module's session data must use this exact key.
