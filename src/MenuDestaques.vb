@@ -10,7 +10,7 @@ Public Class MenuDestaques
     Implements IDadosDestaques
 
     Private vm As MenuDestaquesVM
-    Private mp As NewModelPersistence_
+    Private mp As NewModelPersistence
     Public Event ApagaImagem(ByVal key As String)
     Private seccao1 As String
     Private seccao2 As String
@@ -35,7 +35,7 @@ Public Class MenuDestaques
 
     Public Sub PopulateForm(ByVal anoletivo As Integer, ByVal programa As String, corFundo As Color, ByVal corFooter As Color, ByVal s As Destaques.Styler, ByVal cnnIdent As String, ByVal cnnImagens As String, ByVal user As String, ByVal onChanged As Action)
 
-        mp = New NewModelPersistence_(cnnIdent)
+        mp = New NewModelPersistence(cnnIdent)
 
         conImagens = cnnImagens
         '''''''''''''''''''''''''''''''''''''''DEFINE FORMATO DOS ELEMENTOS'''''''''''''''''''''''''''''''''

@@ -29,7 +29,7 @@ Public Class MenuDestaquesVM
         username = user
         CorGeral = corFundo
         CorBarra = corFooter
-        Dim objPersistence = New NewModelPersistence_(cnnIdent)
+        Dim objPersistence = New NewModelPersistence(cnnIdent)
         Dim seccao = objPersistence.DeSerializeModel(Of SeccaoDeDestaquesDaAplicacao)(key)
         objGlobal = If(seccao Is Nothing, New SeccaoDeDestaquesDaAplicacao(anoLetivo, programa), seccao)
 

@@ -61,7 +61,7 @@ End Namespace
 ''' <summary>
 ''' Keeps models serialized in the host's identity database, one per key.
 ''' </summary>
-Public Class NewModelPersistence_
+Public Class NewModelPersistence
     Private Const TABELA As String = "Modelos (Chave TEXT PRIMARY KEY, Modelo BLOB NOT NULL)"
     Private ReadOnly cnnIdent As String
 

@@ -7,7 +7,7 @@ Public Class JobTests
         Dim modelo As New SeccaoDeDestaquesDaAplicacao(2026, "P") With {.seccao1 = "Avisos", .seccao2 = "Eventos"}
         modelo.LDestaques1.AddRange(seccao1)
         modelo.LDestaques2.AddRange(seccao2)
-        Call New NewModelPersistence_(e.Ident).SerializeModel(modelo, MenuDestaquesVM.GeraChave(2026, "P"))
+        Call New NewModelPersistence(e.Ident).SerializeModel(modelo, MenuDestaquesVM.GeraChave(2026, "P"))
     End Sub
 
     <Fact>

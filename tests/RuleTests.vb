@@ -52,7 +52,7 @@ Public Class MenuDestaquesVMTests
         Dim vm = Modelo(ident)
         vm.SetNomeSeccao2("S2")
         vm.CriarDestaque("S2", "b", "msg", 2).Ativo = True
-        Call New NewModelPersistence_(ident).SerializeModel(vm.GetDestaques(), vm.DaKeyDestaques())
+        Call New NewModelPersistence(ident).SerializeModel(vm.GetDestaques(), vm.DaKeyDestaques())
         Dim login = MenuDestaquesVM.MostraMensagemLogin(7, "P", Color.Red, Color.Green, "Data Source=" & IO.Path.GetTempFileName(), ident)
         Assert.Equal({"S2", "b", "msg"}, {login.destaque2.NomeSeccao, login.destaque2.Titulo, login.destaque2.Mensagem})
         Assert.Equal("", login.destaque1.Titulo)
@@ -65,7 +65,7 @@ Public Class PersistenceTests
 
     <Fact>
     Public Sub ModelsAreKeptPerKey()
-        Dim p As New NewModelPersistence_("Data Source=" & IO.Path.GetTempFileName())
+        Dim p As New NewModelPersistence("Data Source=" & IO.Path.GetTempFileName())
         Assert.Null(p.DeSerializeModel(Of SeccaoDeDestaquesDaAplicacao)("k1"))
         p.SerializeModel(New SeccaoDeDestaquesDaAplicacao(1, "A") With {.seccao1 = "um"}, "k1")
         p.SerializeModel(New SeccaoDeDestaquesDaAplicacao(1, "A") With {.seccao1 = "dois"}, "k1")
