@@ -17,8 +17,8 @@ Public Class MenuDestaques
     Private msg1 As String
     Private msg2 As String
     Private NomePrograma As String
-    Private bloqueia1 As Boolean
-    Private bloqueia2 As Boolean
+    Private editavel1 As Boolean
+    Private editavel2 As Boolean
     Private estaEditar1 As Boolean
     Private estaEditar2 As Boolean
     Public dirtyWarningSec1 As New WarningOnDirty
@@ -70,7 +70,7 @@ Public Class MenuDestaques
 
         ''''''''''''''''''Define os nomes que constam nos label''''''''''
         GroupBoxDestaque1.Text = vm.DaNomeSeccao1 & " (Título da secção esquerda do rodapé)"
-        GroupBoxDestaque2.Text = vm.DanomeSeccao2 & " (Título da secção direita do rodapé)"
+        GroupBoxDestaque2.Text = vm.DaNomeSeccao2 & " (Título da secção direita do rodapé)"
         PreencheSeccao1()
         PreencheSeccao2()
         MostraFoto()
@@ -89,7 +89,7 @@ Public Class MenuDestaques
         args.CorFooter = vm.CorBarraPreVisualizar
 
         args.NomeSeccao1 = vm.DaNomeSeccao1
-        args.NomeSeccao2 = vm.DanomeSeccao2
+        args.NomeSeccao2 = vm.DaNomeSeccao2
 
 
         args.Titulo1 = Destaque1.Titulo
@@ -101,28 +101,28 @@ Public Class MenuDestaques
     End Sub
 
     Private Sub Previsualizar1_Click(sender As System.Object, e As System.EventArgs) Handles btPrevisualizar1.Click
-        Dim DestaquesTuple As Tuple(Of Destaque, Destaque) = GetDestaquesAtivosTopreview()
+        Dim DestaquesTuple As Tuple(Of Destaque, Destaque) = GetDestaquesAtivosToPreview()
         ShowPreview(Destaque1:=DestaquesTuple.Item1, Destaque2:=DestaquesTuple.Item2)
     End Sub
 
     Private Sub Previsualizar2_Click(sender As System.Object, e As System.EventArgs) Handles btPrevisualizar2.Click
-        Dim DestaquesTuple As Tuple(Of Destaque, Destaque) = GetDestaquesAtivosTopreview()
+        Dim DestaquesTuple As Tuple(Of Destaque, Destaque) = GetDestaquesAtivosToPreview()
         ShowPreview(Destaque1:=DestaquesTuple.Item1, Destaque2:=DestaquesTuple.Item2)
     End Sub
 
-    Private Function GetDestaquesAtivosTopreview() As Tuple(Of Destaque, Destaque)
+    Private Function GetDestaquesAtivosToPreview() As Tuple(Of Destaque, Destaque)
         Dim D1 As CyvaTec.Destaques.Destaque = vm.DaDestaqueAtivo1
         Dim D2 As CyvaTec.Destaques.Destaque = vm.DaDestaqueAtivo2
         ' The preview uses the unsaved editor text and title in place of the stored ones. A
         ' missing session message becomes a single space.
-        Dim msg_ As String = If(System.Web.HttpContext.Current.Session("Mensagem1") Is Nothing, " ", System.Web.HttpContext.Current.Session("Mensagem1").ToString)
-        Dim mensagem2_ As String = If(System.Web.HttpContext.Current.Session("Mensagem2") Is Nothing, " ", System.Web.HttpContext.Current.Session("Mensagem2").ToString)
+        Dim mensagemEditor1 As String = If(System.Web.HttpContext.Current.Session("Mensagem1") Is Nothing, " ", System.Web.HttpContext.Current.Session("Mensagem1").ToString)
+        Dim mensagemEditor2 As String = If(System.Web.HttpContext.Current.Session("Mensagem2") Is Nothing, " ", System.Web.HttpContext.Current.Session("Mensagem2").ToString)
 
 
         D1.Titulo = TxtTituloSec1.Text
-        D1.Mensagem = msg_
+        D1.Mensagem = mensagemEditor1
         D2.Titulo = TxtTituloSec2.Text
-        D2.Mensagem = mensagem2_
+        D2.Mensagem = mensagemEditor2
 
         Return System.Tuple.Create(Of Destaques.Destaque, Destaques.Destaque)(D1, D2)
     End Function
@@ -191,12 +191,12 @@ Public Class MenuDestaques
             AtivaDestaque1()
 
         ElseIf DGVSeccao1.Columns(e.ColumnIndex).Name = DGBtPreVisualizar1.Name Then
-            Dim Destaque_ As Destaque = TryCast(DGVSeccao1.Rows(e.RowIndex).Tag, Destaque)
-            If Destaque_ Is Nothing Then Return
+            Dim destaqueClicado As Destaque = TryCast(DGVSeccao1.Rows(e.RowIndex).Tag, Destaque)
+            If destaqueClicado Is Nothing Then Return
 
             ' Pairs the clicked highlight with the active one of the other section, so the preview
             ' shows both footer sections together.
-            ShowPreview(Destaque_, vm.DaDestaqueAtivo2)
+            ShowPreview(destaqueClicado, vm.DaDestaqueAtivo2)
         End If
 
     End Sub
@@ -213,22 +213,22 @@ Public Class MenuDestaques
         ElseIf DGVSeccao2.Columns(e.ColumnIndex).Name = DGBtAtivar2.Name Then
             AtivaDestaque2()
         ElseIf DGVSeccao2.Columns(e.ColumnIndex).Name = DGBtPrevisualizar2.Name Then
-            Dim Destaque_ As Destaque = TryCast(DGVSeccao2.Rows(e.RowIndex).Tag, Destaque)
-            If Destaque_ Is Nothing Then Return
+            Dim destaqueClicado As Destaque = TryCast(DGVSeccao2.Rows(e.RowIndex).Tag, Destaque)
+            If destaqueClicado Is Nothing Then Return
 
-            ShowPreview(vm.DaDestaqueAtivo1, Destaque_)
+            ShowPreview(vm.DaDestaqueAtivo1, destaqueClicado)
         End If
     End Sub
 
     Private Sub LblLinkNomeSeccao1_LinkClicked(sender As Object, e As Gizmox.WebGUI.Forms.LinkLabelLinkClickedEventArgs) Handles LblLinkNomeSeccao1.LinkClicked
         Dim jnome As New JNomeSeccao
-        AddHandler jnome.AlterouNomeSeccao, AddressOf DaNomeSeccao1
+        AddHandler jnome.AlterouNomeSeccao, AddressOf AlteraNomeSeccao1
         jnome.ShowDialog()
     End Sub
 
     Private Sub LblLinkNomeSeccao2_LinkClicked(sender As Object, e As Gizmox.WebGUI.Forms.LinkLabelLinkClickedEventArgs) Handles LblLinkNomeSeccao2.LinkClicked
         Dim jnome As New JNomeSeccao
-        AddHandler jnome.AlterouNomeSeccao, AddressOf DaNomeSeccao2
+        AddHandler jnome.AlterouNomeSeccao, AddressOf AlteraNomeSeccao2
         jnome.ShowDialog()
     End Sub
 
@@ -335,22 +335,22 @@ Public Class MenuDestaques
             Dim ii As Integer = i2 - i1
             str = str.Substring(0, ii)
         End If
-        Dim destaque__ As Destaque
+        Dim dest As Destaque
         ' estaEditar1 decides between updating the row last clicked, read through CurrentRow.Tag,
         ' and creating a new highlight in section 1.
         If estaEditar1 Then
-            destaque__ = CType(DGVSeccao1.CurrentRow.Tag, Destaque)
-            destaque__.Titulo = TxtTituloSec1.Text
-            destaque__.Mensagem = str
+            dest = CType(DGVSeccao1.CurrentRow.Tag, Destaque)
+            dest.Titulo = TxtTituloSec1.Text
+            dest.Mensagem = str
         Else
             ' The last argument is the section number, 1 here and 2 in Gravar2_Click.
-            destaque__ = vm.CriarDestaque(vm.DaNomeSeccao1, TxtTituloSec1.Text, str, 1)
+            dest = vm.CriarDestaque(vm.DaNomeSeccao1, TxtTituloSec1.Text, str, 1)
         End If
         SerializeModelAndRaiseOnChanged()
         ' A highlight that is saved while inactive prompts the user to activate it. Ativa1
         ' receives it as the callback argument.
-        If destaque__.Ativo = False Then
-            MyMsg.YN("Deseja ativar o destaque criado?", AddressOf Ativa1, destaque__)
+        If dest.Ativo = False Then
+            MyMsg.YN("Deseja ativar o destaque criado?", AddressOf Ativa1, dest)
         End If
         RefreshEditor(APB_contentorMensagem1, GroupBoxDestaque1)
         PreencheSeccao1()
@@ -363,7 +363,7 @@ Public Class MenuDestaques
             msg2 = ""
         End If
         Dim str, str1 As String
-        Dim destaque__ As Destaque
+        Dim dest As Destaque
 
         str = If(System.Web.HttpContext.Current.Session("Mensagem2"), msg2).ToString
         str1 = "<br>"
@@ -375,15 +375,15 @@ Public Class MenuDestaques
         End If
 
         If estaEditar2 Then
-            destaque__ = CType(DGVSeccao2.CurrentRow.Tag, Destaque)
-            destaque__.Titulo = TxtTituloSec2.Text
-            destaque__.Mensagem = str
+            dest = CType(DGVSeccao2.CurrentRow.Tag, Destaque)
+            dest.Titulo = TxtTituloSec2.Text
+            dest.Mensagem = str
         Else
-            destaque__ = vm.CriarDestaque(vm.DanomeSeccao2, TxtTituloSec2.Text, str, 2)
+            dest = vm.CriarDestaque(vm.DaNomeSeccao2, TxtTituloSec2.Text, str, 2)
         End If
         SerializeModelAndRaiseOnChanged()
-        If destaque__.Ativo = False Then
-            MyMsg.YN("Deseja ativar o destaque criado?", AddressOf Ativa2, destaque__)
+        If dest.Ativo = False Then
+            MyMsg.YN("Deseja ativar o destaque criado?", AddressOf Ativa2, dest)
         End If
         RefreshEditor(APB_contentorMensagem2, GroupBoxDestaque2)
 
@@ -394,12 +394,11 @@ Public Class MenuDestaques
     Private Sub Ativa1(ByVal i As Object)
         dirtyWarningSec1.SetWarningsToEnableTo(False)
 
-        Dim destaque__ As Destaque
-        destaque__ = CType(i, Destaque)
+        Dim dest As Destaque = CType(i, Destaque)
         ' Switch off every highlight in section 1 before setting this one, so only one highlight
         ' per section is active.
         vm.DesativaDestaque1()
-        destaque__.Ativo = True
+        dest.Ativo = True
         SerializeModelAndRaiseOnChanged()
         PreencheSeccao1()
         dirtyWarningSec1.SetWarningsToEnableTo(True)
@@ -407,27 +406,25 @@ Public Class MenuDestaques
 
     Private Sub Ativa2(ByVal i As Object)
         dirtyWarningSec2.SetWarningsToEnableTo(False)
-        Dim destaque__ As Destaque
-        destaque__ = CType(i, Destaque)
+        Dim dest As Destaque = CType(i, Destaque)
 
         vm.DesativaDestaque2()
-        destaque__.Ativo = True
+        dest.Ativo = True
         SerializeModelAndRaiseOnChanged()
         PreencheSeccao2()
         dirtyWarningSec2.SetWarningsToEnableTo(True)
     End Sub
 
     Private Sub AtivaDestaque1()
-        Dim destaque__ As Destaque
-        destaque__ = CType(DGVSeccao1.CurrentRow.Tag, Destaque)
+        Dim dest As Destaque = CType(DGVSeccao1.CurrentRow.Tag, Destaque)
         ' Clicking the activate icon toggles. On an active highlight it leaves the section with
         ' none active. Otherwise every highlight in the section is switched off first, so at most
         ' one stays active.
-        If destaque__.Ativo Then
+        If dest.Ativo Then
             vm.DesativaDestaque1()
         Else
             vm.DesativaDestaque1()
-            destaque__.Ativo = True
+            dest.Ativo = True
         End If
 
         SerializeModelAndRaiseOnChanged()
@@ -435,13 +432,12 @@ Public Class MenuDestaques
     End Sub
 
     Private Sub AtivaDestaque2()
-        Dim destaque__ As Destaque
-        destaque__ = CType(DGVSeccao2.CurrentRow.Tag, Destaque)
-        If destaque__.Ativo Then
+        Dim dest As Destaque = CType(DGVSeccao2.CurrentRow.Tag, Destaque)
+        If dest.Ativo Then
             vm.DesativaDestaque2()
         Else
             vm.DesativaDestaque2()
-            destaque__.Ativo = True
+            dest.Ativo = True
         End If
         SerializeModelAndRaiseOnChanged()
         PreencheSeccao2()
@@ -450,13 +446,13 @@ Public Class MenuDestaques
     Private Sub AtribuirEnables1(ByVal state As Boolean)
         TxtTituloSec1.Enabled = state
         btGravar1.Enabled = state
-        bloqueia1 = state
+        editavel1 = state
     End Sub
 
     Private Sub AtribuirEnables2(ByVal state As Boolean)
         TxtTituloSec2.Enabled = state
         btGravar2.Enabled = state
-        bloqueia2 = state
+        editavel2 = state
     End Sub
 
     Private Sub btNovoDestaque1_LinkClicked(sender As Object, e As Gizmox.WebGUI.Forms.LinkLabelLinkClickedEventArgs) Handles btNovoDestaque1.LinkClicked
@@ -513,7 +509,7 @@ Public Class MenuDestaques
         Get
             ' Returns true while the title and save button of section 1 are enabled. Only
             ' AtribuirEnables1 changes it, and the setter ignores its value.
-            Return bloqueia1
+            Return editavel1
         End Get
         Set(ByVal value As Boolean)
 
@@ -523,7 +519,7 @@ Public Class MenuDestaques
     Public Property PodeEditar2() As Boolean Implements IDadosDestaques.PodeEditar2
 
         Get
-            Return bloqueia2
+            Return editavel2
         End Get
         Set(ByVal value As Boolean)
 
@@ -581,7 +577,7 @@ Public Class MenuDestaques
         MostraFoto()
     End Sub
 
-    Private Sub DaNomeSeccao1(ByVal nome As String)
+    Private Sub AlteraNomeSeccao1(ByVal nome As String)
         seccao1 = nome
         GroupBoxDestaque1.Text = seccao1 & " (Título da secção esquerda do rodapé)"
 
@@ -594,7 +590,7 @@ Public Class MenuDestaques
         PreencheSeccao1()
     End Sub
 
-    Private Sub DaNomeSeccao2(ByVal nome As String)
+    Private Sub AlteraNomeSeccao2(ByVal nome As String)
         seccao2 = nome
         GroupBoxDestaque2.Text = seccao2 & " (Título da secção direita do rodapé)"
 

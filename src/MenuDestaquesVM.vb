@@ -80,7 +80,7 @@ Public Class MenuDestaquesVM
     Public Function DaNomeSeccao1() As String
         Return objGlobal.seccao1
     End Function
-    Public Function DanomeSeccao2() As String
+    Public Function DaNomeSeccao2() As String
         Return objGlobal.seccao2
     End Function
 
