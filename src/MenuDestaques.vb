@@ -330,10 +330,7 @@ Public Class MenuDestaques
         ' example, "Olá<br>" has 7 characters, minus 4 leaves "Olá". With "a<br><br>", only the
         ' last one goes.
         If str.ToLower().EndsWith(str1) Then
-            Dim i2 As Integer = str.Length
-            Dim i1 As Integer = str1.Length
-            Dim ii As Integer = i2 - i1
-            str = str.Substring(0, ii)
+            str = str.Substring(0, str.Length - str1.Length)
         End If
         Dim dest As Destaque
         ' estaEditar1 decides between updating the row last clicked, read through CurrentRow.Tag,
@@ -368,10 +365,7 @@ Public Class MenuDestaques
         str = If(System.Web.HttpContext.Current.Session("Mensagem2"), msg2).ToString
         str1 = "<br>"
         If str.ToLower().EndsWith(str1) Then
-            Dim i2 As Integer = str.Length
-            Dim i1 As Integer = str1.Length
-            Dim ii As Integer = i2 - i1
-            str = str.Substring(0, ii)
+            str = str.Substring(0, str.Length - str1.Length)
         End If
 
         If estaEditar2 Then
@@ -459,8 +453,7 @@ Public Class MenuDestaques
         ' New highlight mode. Gravar1_Click will create rather than update.
         estaEditar1 = False
         AtribuirEnables1(True)
-        If DGVSeccao1.RowCount < 0 Then
-        Else
+        If DGVSeccao1.RowCount >= 0 Then
             TxtTituloSec1.Text = ""
             msg1 = ""
 
@@ -472,8 +465,7 @@ Public Class MenuDestaques
     Private Sub btNovoDestaque2_LinkClicked(sender As Object, e As Gizmox.WebGUI.Forms.LinkLabelLinkClickedEventArgs) Handles btNovoDestaque2.LinkClicked
         estaEditar2 = False
         AtribuirEnables2(True)
-        If DGVSeccao2.RowCount < 0 Then
-        Else
+        If DGVSeccao2.RowCount >= 0 Then
             TxtTituloSec2.Text = ""
             msg2 = ""
             RefreshEditor(APB_contentorMensagem2, GroupBoxDestaque2)
