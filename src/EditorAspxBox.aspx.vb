@@ -20,14 +20,12 @@ Public Class EditorAspxBox
     ''' </summary>
     Private ReadOnly Property RefMenu As MenuDestaques
         Get
-            Dim x = CType(HttpContext.Current.Session("RefMenuDestaques"), MenuDestaques)
-            Return x
+            Return CType(HttpContext.Current.Session("RefMenuDestaques"), MenuDestaques)
         End Get
     End Property
 
     Protected Overrides Sub FireEvent(objEvent As Gizmox.WebGUI.Common.Interfaces.IEvent)
         If (objEvent.Type = "message") Then
-            Dim menuAtual = RefMenu
             ' CaixaAtiva picks the section, 1 or 2. Any other value is ignored and nothing is
             ' stored.
             Select Case (CInt(objEvent("CaixaAtiva")))
@@ -38,13 +36,11 @@ Public Class EditorAspxBox
                     If RefMenu.btGravar1.Enabled Then
                         RefMenu.dirtyWarningSec1.IsInEditMode = True
                     End If
-                    Exit Select
                 Case 2
                     HttpContext.Current.Session("Mensagem2") = objEvent("messagetext")
                     If RefMenu.btGravar2.Enabled Then
                         RefMenu.dirtyWarningSec2.IsInEditMode = True
                     End If
-                    Exit Select
             End Select
         End If
     End Sub

@@ -28,8 +28,6 @@ Public Class Mensagem2
 
             RadEditor1.Content = SessaoDados.Mensagem2
 
-        Else
-
         End If
 
     End Sub
