@@ -15,7 +15,7 @@ Public Class MenuDestaquesVM
     Dim key As String
     Dim CorGeral As Color
     Dim CorBarra As Color
-    Dim s As FicheirosDB
+    Dim ficheiros As FicheirosDB
     Dim cnnImagens As String
     Private username As String
 
@@ -25,7 +25,7 @@ Public Class MenuDestaquesVM
     ''' </summary>
     Public Sub New(ByVal anoLetivo As Integer, ByVal programa As String, ByVal corFundo As Color, ByVal corFooter As Color, ByVal cnnImagem As String, ByVal cnnIdent As String, ByVal user As String)
         key = GeraChave(anoLetivo, programa)
-        s = New FicheirosDB(cnnImagem)
+        ficheiros = New FicheirosDB(cnnImagem)
         username = user
         CorGeral = corFundo
         CorBarra = corFooter
@@ -36,11 +36,11 @@ Public Class MenuDestaquesVM
     End Sub
 
     Public Function VerificaSeTemImagemEscola() As Boolean
-        Return s.VerificaSeTemImagem(key)
+        Return ficheiros.VerificaSeTemImagem(key)
     End Function
 
     Public Sub ApagarImagem()
-        s.ApagarImagem(key)
+        ficheiros.ApagarImagem(key)
     End Sub
 
     Public Function GetDestaques() As SeccaoDeDestaquesDaAplicacao
@@ -142,7 +142,7 @@ Public Class MenuDestaquesVM
     ''' Uses the key passed in, not the key of this model.
     ''' </summary>
     Public Sub SendFileToSaveToDB(ByVal strFilePath As String, ByVal key As String)
-        s.SendFileToSaveToDB(strFilePath, key)
+        ficheiros.SendFileToSaveToDB(strFilePath, key)
     End Sub
 
     ''' <summary>
@@ -183,7 +183,7 @@ Public Class MenuDestaquesVM
         Return key
     End Function
     Public Function GetLogoInDb() As Image
-        Return ByteToImage(s.Get(key))
+        Return ByteToImage(ficheiros.Get(key))
 
     End Function
 
@@ -192,8 +192,6 @@ Public Class MenuDestaquesVM
     ''' lifetime. If b is Nothing, the MemoryStream constructor throws.
     ''' </summary>
     Private Function ByteToImage(b As Byte()) As Image
-        Dim stImg As MemoryStream = New MemoryStream(b)
-        Dim imgFromStream As New Bitmap(stImg)
-        Return imgFromStream
+        Return New Bitmap(New MemoryStream(b))
     End Function
 End Class
