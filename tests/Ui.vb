@@ -23,8 +23,7 @@ Friend Module Ui
         Dim args As New MouseEventArgs(MouseButtons.Left, 1, p.X, p.Y, 0)
         For Each evento In {"OnMouseDown", "OnClick", "OnMouseClick", "OnMouseUp"}
             If control.IsDisposed Then Exit For
-            Dim m = GetType(Control).GetMethod(evento, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
-            Dim metodo = control.GetType().GetMethod(evento, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, Nothing, m.GetParameters().Select(Function(x) x.ParameterType).ToArray(), Nothing)
+            Dim metodo = GetType(Control).GetMethod(evento, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
             metodo.Invoke(control, {If(evento = "OnClick", CType(EventArgs.Empty, Object), args)})
         Next
     End Sub
