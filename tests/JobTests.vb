@@ -190,7 +190,7 @@ Public Class JobTests
                 Assert.Equal({"Avisos", "A2", "m2", "", "", ""}, {"LblNomeSec1", "LblTitulo1", "HtmlBox1", "LblNomeSec2", "LblTitulo2", "HtmlBox2"}.Select(texto))
                 Assert.Contains("© " & DateTime.Now.Year & " ", texto("lblInfoGalmelio"))
                 Assert.Equal(Color.Blue, rodape.BackColor)
-            Assert.Equal(Color.Navy, Find(Of Panel)(rodape, "PnlFooter").BackColor)
+                Assert.Equal(Color.Navy, Find(Of Panel)(rodape, "PnlFooter").BackColor)
                 Assert.Equal({"http://www.exemplo-software.example/"}, Abridor.Abertos(Sub() Click(Find(Of PictureBox)(rodape, "PbLogoGalmelio"))))
             End Using
         End Using
